@@ -44,7 +44,7 @@ Public Class Form1
             For Each archivo As String In My.Computer.FileSystem.GetFiles(App_Path() + a, FileIO.SearchOption.SearchAllSubDirectories)
                 Dim archivo2X, archivo2N As String
                 archivo2X = archivo.Substring(archivo.LastIndexOf(a))
-                archivo2N = archivo2X.Replace(a + "\", "")
+                archivo2N = archivo2X.Replace(a + Path.DirectorySeparatorChar, "")
                 archivo2N = archivo2N.Replace("\", "/")
                 My.Computer.FileSystem.WriteAllText(a + ".xml", "" & (NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2N.Replace("d_/", "d:/") + "' Type='" + DalmeNia + "'>" + "<![CDATA[" + a + "//" + archivo2N + "]]>" + "</File>"), True)
 
@@ -59,7 +59,7 @@ Public Class Form1
             For Each archivo2 As String In My.Computer.FileSystem.GetFiles(App_Path() + a, FileIO.SearchOption.SearchAllSubDirectories)
                 Dim archivo2bX, archivo2bN As String
                 archivo2bX = archivo2.Substring(archivo2.LastIndexOf(a))
-                archivo2bN = archivo2bX.Replace(a + "\", "")
+                archivo2bN = archivo2bX.Replace(a + Path.DirectorySeparatorChar, "")
                 archivo2bN = archivo2bN.Replace("\", "/")
                 My.Computer.FileSystem.WriteAllText(a + ".xml", "" & (NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2bN.Replace("d_/", "d:/") + "' Type='" + DalmeNia + "'>" + "<![CDATA[" + a + "//" + archivo2bN + "]]>" + "</File>"), True)
 
@@ -70,15 +70,16 @@ Public Class Form1
         End If
     End Sub
     Sub Compilar(a As Object)
-        CrearXml(a)
         'Compilando
         Dim Extras As Boolean = IO.File.Exists("System/config.txt")
         Dim LineasArchivo() As String = System.IO.File.ReadAllLines(App_Path() & "System/config.txt")
         If LineasArchivo(0) = "IvFile=Si" Then
             DalmeNia = "3"
+            CrearXml(a)
             Shell("System/FileArchiver_EterPack.exe """ + a.replace("_descompilado", "_descompilado.xml") + """", vbMinimizedFocus)
         Else
             DalmeNia = "XTEA | LZO"
+            CrearXml(a)
             Shell("System/FileArchiver_EterPack.exe """ + a.replace("_descompilado", "_descompilado.xml") + """", vbMinimizedFocus)
         End If
         Timer1.Enabled = True
@@ -103,11 +104,11 @@ Public Class Form1
             My.Computer.FileSystem.DeleteFile(App_Path() & "System/temp.xml")
         End If
         If a = "item_proto" Then 'Decompila item_proto
-            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + Chr(13) + Chr(10) + vbTab + "<ReadItemProto ItemProtoPath='" + a + "'" + "OutputPath='" + a.replace("item_proto", "item_proto.xml") + "' />" + NewLine + "</ScriptFile>", True)
+            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + Chr(13) + Chr(10) + vbTab + "<ReadItemProto ItemProtoPath='" + a + "'" + " OutputPath='" + a.replace("item_proto", "item_proto.xml") + "' />" + NewLine + "</ScriptFile>", True)
             Shell("System/FileArchiver_Proto System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         ElseIf a = "mob_proto" Then 'Descomipla mob_proto
-            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + Chr(13) + Chr(10) + vbTab + "<mob_proto_extract path='" + a + "'" + "output='" + a.replace("mob_proto", "mob_proto.xml") + "' />" + NewLine + "</ScriptFile>", True)
+            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + Chr(13) + Chr(10) + vbTab + "<mob_proto_extract path='" + a + "'" + " output='" + a.replace("mob_proto", "mob_proto.xml") + "' />" + NewLine + "</ScriptFile>", True)
             Shell("System/FileArchiver_Proto System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         Else
@@ -124,7 +125,7 @@ Public Class Form1
             Shell("System/FileArchiver_Proto System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         ElseIf a = "mob_proto.xml" Then 'recompila mob_proto
-            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + Chr(13) + Chr(10) + vbTab + "<mob_proto_create path='" + a + "'" + "output='" + a.replace("mob_proto.xml", "mob_proto") + "' />" + NewLine + "</ScriptFile>", True)
+            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + Chr(13) + Chr(10) + vbTab + "<mob_proto_create path='" + a + "'" + " output='" + a.replace("mob_proto.xml", "mob_proto") + "' />" + NewLine + "</ScriptFile>", True)
             Shell("System/FileArchiver_Proto System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         Else
@@ -141,7 +142,7 @@ Public Class Form1
             Shell("System/m2_item System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         ElseIf a = "mob_proto" Then 'Descomipla mob_proto
-            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<Buildfile version='1.1'>" + ControlChars.NewLine + vbTab + "<Action type='mob_proto_extract' path='" + a + " '" + "output='" + a.replace("mob_proto", "mob_proto.xml") + "' />" + NewLine + "</Buildfile>", True)
+            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<Buildfile version='1.1'>" + ControlChars.NewLine + vbTab + "<Action type='mob_proto_extract' path='" + a + "'" + " output='" + a.replace("mob_proto", "mob_proto.xml") + "' />" + NewLine + "</Buildfile>", True)
             Shell("System/m2_mob System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         Else
@@ -154,12 +155,12 @@ Public Class Form1
             My.Computer.FileSystem.DeleteFile(App_Path() & "System/temp.xml")
         End If
         If a = "item_proto.xml" Then 'Recompila item_proto
-            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<Buildfile version='1.1'>" + ControlChars.NewLine + vbTab + "<Action type='item_proto_create' path='" + a.replace("item_proto", "item_proto.xml") + " 'output='" + a + "' />" + NewLine + "</Buildfile>", True)
+            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<Buildfile version='1.1'>" + ControlChars.NewLine + vbTab + "<Action type='item_proto_create' path='" + a + "' output='" + a.replace("item_proto.xml", "item_proto") + "' />" + NewLine + "</Buildfile>", True)
             Shell("System/m2_item System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
 
         ElseIf a = "mob_proto.xml" Then 'recompila mob_proto
-            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<Buildfile version='1.1'>" + ControlChars.NewLine + vbTab + "<Action type='mob_proto_create' path='" + a.replace("mob_proto", "mob_proto.xml") + "'output='" + a + "' />" + NewLine + "</Buildfile>", True)
+            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<Buildfile version='1.1'>" + ControlChars.NewLine + vbTab + "<Action type='mob_proto_create' path='" + a + "' output='" + a.replace("mob_proto.xml", "mob_proto") + "' />" + NewLine + "</Buildfile>", True)
             Shell("System/m2_mob System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         Else
@@ -193,8 +194,8 @@ Public Class Form1
         'abrir el dialogo
         If ofdEix.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim NOMBRE, NOMBRE2 As String
-            NOMBRE = ofdEix.FileName.Substring(ofdEix.FileName.LastIndexOf("\"))
-            NOMBRE2 = NOMBRE.Replace("\", "")
+            NOMBRE = ofdEix.FileName.Substring(ofdEix.FileName.LastIndexOf(Path.DirectorySeparatorChar))
+            NOMBRE2 = NOMBRE.Replace(Path.DirectorySeparatorChar, "")
             Descompilar(NOMBRE2)
         End If
     End Sub
@@ -207,8 +208,8 @@ Public Class Form1
 
         If fb.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim NOMBRE, NOMBRE2 As String
-            NOMBRE = fb.SelectedPath.Substring(fb.SelectedPath.LastIndexOf("\"))
-            NOMBRE2 = NOMBRE.Replace("\", "")
+            NOMBRE = fb.SelectedPath.Substring(fb.SelectedPath.LastIndexOf(Path.DirectorySeparatorChar))
+            NOMBRE2 = NOMBRE.Replace(Path.DirectorySeparatorChar, "")
             Compilar(NOMBRE2)
         End If
     End Sub
@@ -221,8 +222,8 @@ Public Class Form1
 
         If ofdProto.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim NOMBRE, NOMBRE2 As String
-            NOMBRE = ofdProto.FileName.Substring(ofdProto.FileName.LastIndexOf("\"))
-            NOMBRE2 = NOMBRE.Replace("\", "")
+            NOMBRE = ofdProto.FileName.Substring(ofdProto.FileName.LastIndexOf(Path.DirectorySeparatorChar))
+            NOMBRE2 = NOMBRE.Replace(Path.DirectorySeparatorChar, "")
             Descompilar_Proto(NOMBRE2)
         End If
     End Sub
@@ -235,8 +236,8 @@ Public Class Form1
 
         If ofdProto_Nuevo.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim NOMBRE, NOMBRE2 As String
-            NOMBRE = ofdProto_Nuevo.FileName.Substring(ofdProto_Nuevo.FileName.LastIndexOf("\"))
-            NOMBRE2 = NOMBRE.Replace("\", "")
+            NOMBRE = ofdProto_Nuevo.FileName.Substring(ofdProto_Nuevo.FileName.LastIndexOf(Path.DirectorySeparatorChar))
+            NOMBRE2 = NOMBRE.Replace(Path.DirectorySeparatorChar, "")
             Compilar_Proto(NOMBRE2)
         End If
     End Sub
@@ -249,8 +250,8 @@ Public Class Form1
 
         If ofdProto.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim NOMBRE, NOMBRE2 As String
-            NOMBRE = ofdProto.FileName.Substring(ofdProto.FileName.LastIndexOf("\"))
-            NOMBRE2 = NOMBRE.Replace("\", "")
+            NOMBRE = ofdProto.FileName.Substring(ofdProto.FileName.LastIndexOf(Path.DirectorySeparatorChar))
+            NOMBRE2 = NOMBRE.Replace(Path.DirectorySeparatorChar, "")
             Descompilar_Proto_Old(NOMBRE2)
         End If
     End Sub
@@ -263,8 +264,8 @@ Public Class Form1
 
         If ofdProto_Nuevo.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim NOMBRE, NOMBRE2 As String
-            NOMBRE = ofdProto_Nuevo.FileName.Substring(ofdProto_Nuevo.FileName.LastIndexOf("\"))
-            NOMBRE2 = NOMBRE.Replace("\", "")
+            NOMBRE = ofdProto_Nuevo.FileName.Substring(ofdProto_Nuevo.FileName.LastIndexOf(Path.DirectorySeparatorChar))
+            NOMBRE2 = NOMBRE.Replace(Path.DirectorySeparatorChar, "")
             Compilar_Proto_Old(NOMBRE2)
         End If
     End Sub
