@@ -90,14 +90,18 @@ Public Class PruebasArchivos
         ' La herramienta espera leyendo una tubería vacía hasta que la prueba la termina.
         File.Delete("System/espera.xml")
         Process.Start("mkfifo", "System/espera.xml").WaitForExit()
-        Using Herramienta As Process = Process.Start(New ProcessStartInfo("System/FileArchiver_EterPack.exe", "System/espera.xml") With {.UseShellExecute = False}),
-              Ventana As Form1 = Abrir_Form1()
-            Ventana.Timer1.Enabled = True
-            Esperar(Function() Ventana.ProgressBar1.Value = 20)
-            Herramienta.Kill()
-            Esperar(Function() Ventana.ProgressBar1.Value = 100)
-            Assert.Equal("100%", Ventana.Label2.Text)
-            Esperar(Function() Ventana.ProgressBar1.Value = 0)
-        End Using
+        Dim Herramienta As Process = Process.Start(New ProcessStartInfo("System/FileArchiver_EterPack.exe", "System/espera.xml") With {.UseShellExecute = False})
+        Try
+            Using Ventana As Form1 = Abrir_Form1()
+                Ventana.Timer1.Enabled = True
+                Esperar(Function() Ventana.ProgressBar1.Value = 20)
+                Herramienta.Kill()
+                Esperar(Function() Ventana.ProgressBar1.Value = 100)
+                Assert.Equal("100%", Ventana.Label2.Text)
+                Esperar(Function() Ventana.ProgressBar1.Value = 0)
+            End Using
+        Finally
+            If Not Herramienta.HasExited Then Herramienta.Kill()
+        End Try
     End Sub
 End Class
