@@ -21,8 +21,9 @@ Public Module Servidor
                 Do While Lector.ReadLine() <> ""
                 Loop
                 Dim Archivo As String = Path.Combine(Carpeta, Uri.UnescapeDataString(Ruta).TrimStart("/"c))
-                Dim Cuerpo() As Byte = If(File.Exists(Archivo), File.ReadAllBytes(Archivo), New Byte() {})
-                Dim Cabecera() As Byte = Text.Encoding.ASCII.GetBytes(If(File.Exists(Archivo), "HTTP/1.1 200 OK", "HTTP/1.1 404 Not Found") &
+                Dim Existe As Boolean = File.Exists(Archivo)
+                Dim Cuerpo() As Byte = If(Existe, File.ReadAllBytes(Archivo), New Byte() {})
+                Dim Cabecera() As Byte = Text.Encoding.ASCII.GetBytes(If(Existe, "HTTP/1.1 200 OK", "HTTP/1.1 404 Not Found") &
                     vbCrLf & "Content-Length: " & Cuerpo.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
                 Flujo.Write(Cabecera, 0, Cabecera.Length)
                 Flujo.Write(Cuerpo, 0, Cuerpo.Length)
