@@ -40,7 +40,7 @@ Public Class Form1
             Dim archivos = My.Computer.FileSystem.FindInFiles(App_Path() + a, "", True, FileIO.SearchOption.SearchAllSubDirectories)
 
 
-            My.Computer.FileSystem.WriteAllText(a + ".xml", "<ScriptFile Version='3'>" + ControlChars.NewLine + vbTab + "<CreateEterPack ArchivePath='" + a.replace("_descompilado", "") + "'>", True)
+            My.Computer.FileSystem.WriteAllText(a + ".xml", "<ScriptFile Version='3'>" + ControlChars.NewLine + vbTab + "<CreateEterPack ArchivePath='" + a.replace("_descompilado", "") + "'>", False)
             For Each archivo As String In My.Computer.FileSystem.GetFiles(App_Path() + a, FileIO.SearchOption.SearchAllSubDirectories)
                 Dim archivo2X, archivo2N As String
                 archivo2X = archivo.Substring(archivo.LastIndexOf(a))
@@ -54,7 +54,7 @@ Public Class Form1
         ElseIf DalmeNia = "3" Then
             System.IO.Directory.CreateDirectory(App_Path() + "iv")
             Dim archivos2 = My.Computer.FileSystem.FindInFiles(App_Path() + a, "", True, FileIO.SearchOption.SearchAllSubDirectories)
-            My.Computer.FileSystem.WriteAllText(a + ".xml", "<ScriptFile Version='3'>" + NewLine + vbTab + "<CreateEterPack ArchivePath='" + a.replace("_descompilado", "") + "' IvPath='iv/" + a.replace("_descompilado", "") + "'>", True)
+            My.Computer.FileSystem.WriteAllText(a + ".xml", "<ScriptFile Version='3'>" + NewLine + vbTab + "<CreateEterPack ArchivePath='" + a.replace("_descompilado", "") + "' IvPath='iv/" + a.replace("_descompilado", "") + "'>", False)
 
             For Each archivo2 As String In My.Computer.FileSystem.GetFiles(App_Path() + a, FileIO.SearchOption.SearchAllSubDirectories)
                 Dim archivo2bX, archivo2bN As String
@@ -349,7 +349,7 @@ Public Class Form1
     End Sub
 
     Private Sub Timer1_Enabled(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If isRunning("FileArchiver_EterPack.exe") = False Then
+        If isRunning("FileArchiver_EterPack.exe") = False And isRunning("FileArchiver_Proto.exe") = False And isRunning("m2_item.exe") = False And isRunning("m2_mob.exe") = False Then
             Timer1.Enabled = False
             If porciento >= 80 Then
                 Label2.Text = "100%"

@@ -1,7 +1,8 @@
 ' Stand-in for WMI, which needs COM and is not here: compiled into the program, in its namespace, so that
 ' Form1's GetObject("winmgmts:") finds it before Microsoft.VisualBasic's. ExecQuery takes the name out of
 ' "Select * from Win32_Process where name='...'" and returns the running processes of that name; a tool
-' run by mono is named mono-sgen, so its program file is read from /proc/PID/cmdline.
+' run by mono is named mono-sgen, so its program file is read from /proc/PID/cmdline; as on Windows, a
+' tool started without an extension answers to its name with ".exe".
 Imports System.IO
 
 Module WMI
@@ -20,7 +21,7 @@ Class ServicioWMI
         Try
             If String.Equals(Proceso.ProcessName & ".exe", Nombre, StringComparison.OrdinalIgnoreCase) Then Return True
             Dim Argumentos() As String = File.ReadAllText("/proc/" & Proceso.Id & "/cmdline").Split(ChrW(0))
-            Return Argumentos.Any(Function(Argumento) Path.GetFileName(Argumento) = Nombre)
+            Return Argumentos.Any(Function(Argumento) {Path.GetFileName(Argumento), Path.GetFileName(Argumento) & ".exe"}.Contains(Nombre))
         Catch ex As Exception
             Return False
         End Try

@@ -21,9 +21,13 @@ Public Class PruebasArchivos
             File.WriteAllBytes(Path.Combine(Carpeta, Ruta), Contenidos(Ruta))
         Next
         Using Ventana As Form1 = Abrir_Form1()
-            Ventana.Compilar(Carpeta)
-            Esperar(Function() Ventana.ProgressBar1.Value = 100)
-            Esperar(Function() Ventana.ProgressBar1.Value = 0)
+            For Each Vez As Integer In {1, 2} ' La segunda vez el script de la primera sigue ahí.
+                File.Delete(Nombre & ".eix")
+                Ventana.Compilar(Carpeta)
+                Esperar(Function() Ventana.ProgressBar1.Value = 100)
+                Esperar(Function() Ventana.ProgressBar1.Value = 0)
+                Assert.True(File.Exists(Nombre & ".eix"))
+            Next
             Assert.Contains("ArchivedPath='d:/ymir work/c.bin'", File.ReadAllText(Carpeta & ".xml"))
             Directory.Delete(Carpeta, True)
             Ventana.Descompilar(Nombre & ".eix")
