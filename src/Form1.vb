@@ -5,7 +5,7 @@ Public Class Form1
     Dim Version_Tool As String = "1.1"
     Dim urldescargarversionnueva As String = "http://www.updates.example/descargas/Zone_File_Archiver/New_Version.rar"
     Dim urlcheckversion As String = "http://www.updates.example/descargas/Zone_File_Archiver/version_zone_archiver.txt"
-    Dim DalmeNia As String
+    Dim TipoArchivo As String
     Dim Lenguaje As String
     Dim porciento As Integer
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -16,9 +16,9 @@ Public Class Form1
         Dim Extras As Boolean = IO.File.Exists("System/config.txt")
         Dim LineasArchivo() As String = System.IO.File.ReadAllLines(App_Path() & "System/config.txt")
         If LineasArchivo(0) = "IvFile=Si" Then
-            DalmeNia = "3"
+            TipoArchivo = "3"
         Else
-            DalmeNia = "LZO"
+            TipoArchivo = "LZO"
         End If
         If LineasArchivo(1) = "Español" Then
             Lenguaje = "Esp"
@@ -36,7 +36,7 @@ Public Class Form1
     End Sub
     Sub CrearXml(a As Object)
         'CrearXML
-        If DalmeNia = "XTEA | LZO" Then
+        If TipoArchivo = "XTEA | LZO" Then
             Dim archivos = My.Computer.FileSystem.FindInFiles(App_Path() + a, "", True, FileIO.SearchOption.SearchAllSubDirectories)
 
 
@@ -46,12 +46,12 @@ Public Class Form1
                 archivo2X = archivo.Substring(archivo.LastIndexOf(a))
                 archivo2N = archivo2X.Replace(a + Path.DirectorySeparatorChar, "")
                 archivo2N = archivo2N.Replace("\", "/")
-                My.Computer.FileSystem.WriteAllText(a + ".xml", "" & (NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2N.Replace("d_/", "d:/") + "' Type='" + DalmeNia + "'>" + "<![CDATA[" + a + "//" + archivo2N + "]]>" + "</File>"), True)
+                My.Computer.FileSystem.WriteAllText(a + ".xml", "" & (NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2N.Replace("d_/", "d:/") + "' Type='" + TipoArchivo + "'>" + "<![CDATA[" + a + "//" + archivo2N + "]]>" + "</File>"), True)
 
             Next
             My.Computer.FileSystem.WriteAllText(a + ".xml", NewLine + vbTab + "</CreateEterPack>" + NewLine + "</ScriptFile>", True)
 
-        ElseIf DalmeNia = "3" Then
+        ElseIf TipoArchivo = "3" Then
             System.IO.Directory.CreateDirectory(App_Path() + "iv")
             Dim archivos2 = My.Computer.FileSystem.FindInFiles(App_Path() + a, "", True, FileIO.SearchOption.SearchAllSubDirectories)
             My.Computer.FileSystem.WriteAllText(a + ".xml", "<ScriptFile Version='3'>" + NewLine + vbTab + "<CreateEterPack ArchivePath='" + a.replace("_descompilado", "") + "' IvPath='iv/" + a.replace("_descompilado", "") + "'>", False)
@@ -61,7 +61,7 @@ Public Class Form1
                 archivo2bX = archivo2.Substring(archivo2.LastIndexOf(a))
                 archivo2bN = archivo2bX.Replace(a + Path.DirectorySeparatorChar, "")
                 archivo2bN = archivo2bN.Replace("\", "/")
-                My.Computer.FileSystem.WriteAllText(a + ".xml", "" & (NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2bN.Replace("d_/", "d:/") + "' Type='" + DalmeNia + "'>" + "<![CDATA[" + a + "//" + archivo2bN + "]]>" + "</File>"), True)
+                My.Computer.FileSystem.WriteAllText(a + ".xml", "" & (NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2bN.Replace("d_/", "d:/") + "' Type='" + TipoArchivo + "'>" + "<![CDATA[" + a + "//" + archivo2bN + "]]>" + "</File>"), True)
 
             Next
             My.Computer.FileSystem.WriteAllText(a + ".xml", NewLine + vbTab + "</CreateEterPack>" + NewLine + "</ScriptFile>", True)
@@ -74,11 +74,11 @@ Public Class Form1
         Dim Extras As Boolean = IO.File.Exists("System/config.txt")
         Dim LineasArchivo() As String = System.IO.File.ReadAllLines(App_Path() & "System/config.txt")
         If LineasArchivo(0) = "IvFile=Si" Then
-            DalmeNia = "3"
+            TipoArchivo = "3"
             CrearXml(a)
             Shell("System/FileArchiver_EterPack.exe """ + a.replace("_descompilado", "_descompilado.xml") + """", vbMinimizedFocus)
         Else
-            DalmeNia = "XTEA | LZO"
+            TipoArchivo = "XTEA | LZO"
             CrearXml(a)
             Shell("System/FileArchiver_EterPack.exe """ + a.replace("_descompilado", "_descompilado.xml") + """", vbMinimizedFocus)
         End If
