@@ -341,14 +341,14 @@ Public Class Form1
 
     End Function
 
-    Sub Timer2_Enabled(sender As Object, e As EventArgs) Handles Timer2.Tick
+    Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         porciento = 0
         ProgressBar1.Value = 0
         Label2.Text = "0%"
         Timer2.Enabled = False
     End Sub
 
-    Private Sub Timer1_Enabled(sender As Object, e As EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         If isRunning("FileArchiver_EterPack.exe") = False And isRunning("FileArchiver_Proto.exe") = False And isRunning("m2_item.exe") = False And isRunning("m2_mob.exe") = False Then
             Timer1.Enabled = False
             If porciento >= 80 Then
