@@ -26,7 +26,7 @@ Partial Class Form1
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.ArchivoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SalirToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExtraerArchivoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ComprimirArchivoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ExtraerProtoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -69,16 +69,16 @@ Partial Class Form1
         '
         'ArchivoToolStripMenuItem
         '
-        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SalirToolStripMenuItem, Me.ComprimirArchivoToolStripMenuItem, Me.ToolStripSeparator1, Me.ExtraerProtoToolStripMenuItem, Me.ComprimirProtoToolStripMenuItem, Me.ToolStripSeparator3, Me.ExtraerProtoOldToolStripMenuItem, Me.ComprimirProtoOldToolStripMenuItem, Me.ToolStripSeparator2, Me.SalirToolStripMenuItem1})
+        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExtraerArchivoToolStripMenuItem, Me.ComprimirArchivoToolStripMenuItem, Me.ToolStripSeparator1, Me.ExtraerProtoToolStripMenuItem, Me.ComprimirProtoToolStripMenuItem, Me.ToolStripSeparator3, Me.ExtraerProtoOldToolStripMenuItem, Me.ComprimirProtoOldToolStripMenuItem, Me.ToolStripSeparator2, Me.SalirToolStripMenuItem1})
         Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
         Me.ArchivoToolStripMenuItem.Size = New System.Drawing.Size(60, 20)
         Me.ArchivoToolStripMenuItem.Text = "Archivo"
         '
-        'SalirToolStripMenuItem
+        'ExtraerArchivoToolStripMenuItem
         '
-        Me.SalirToolStripMenuItem.Name = "SalirToolStripMenuItem"
-        Me.SalirToolStripMenuItem.Size = New System.Drawing.Size(202, 22)
-        Me.SalirToolStripMenuItem.Text = "Extraer Archivo"
+        Me.ExtraerArchivoToolStripMenuItem.Name = "ExtraerArchivoToolStripMenuItem"
+        Me.ExtraerArchivoToolStripMenuItem.Size = New System.Drawing.Size(202, 22)
+        Me.ExtraerArchivoToolStripMenuItem.Text = "Extraer Archivo"
         '
         'ComprimirArchivoToolStripMenuItem
         '
@@ -266,7 +266,7 @@ Partial Class Form1
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ArchivoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OpcionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExtraerArchivoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OpcionesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BuscarActualizacionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox

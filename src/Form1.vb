@@ -185,7 +185,7 @@ Public Class Form1
         Form3.Show()
     End Sub
 
-    Private Sub SalirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalirToolStripMenuItem.Click
+    Private Sub ExtraerArchivoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExtraerArchivoToolStripMenuItem.Click
         Dim ofdEix As New OpenFileDialog
         ofdEix.InitialDirectory() = App_Path()
         ofdEix.Filter = "Eix Files|*.eix"
@@ -381,7 +381,7 @@ Public Class Form1
             ArchivoToolStripMenuItem.Text = "Archive"
             OpcionesToolStripMenuItem.Text = "Options"
 
-            SalirToolStripMenuItem.Text = "Unpack Archive"
+            ExtraerArchivoToolStripMenuItem.Text = "Unpack Archive"
             ComprimirArchivoToolStripMenuItem.Text = "Pack Archive"
             ExtraerProtoToolStripMenuItem.Text = "Unpack Proto            40k"
             ComprimirProtoToolStripMenuItem.Text = "Pack Proto                 40k"
