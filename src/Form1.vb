@@ -104,11 +104,11 @@ Public Class Form1
             My.Computer.FileSystem.DeleteFile(App_Path() & "System/temp.xml")
         End If
         If a = "item_proto" Then 'Decompila item_proto
-            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + Chr(13) + Chr(10) + vbTab + "<ReadItemProto ItemProtoPath='" + a + "'" + " OutputPath='" + a.replace("item_proto", "item_proto.xml") + "' />" + NewLine + "</ScriptFile>", True)
+            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + NewLine + vbTab + "<ReadItemProto ItemProtoPath='" + a + "'" + " OutputPath='" + a.replace("item_proto", "item_proto.xml") + "' />" + NewLine + "</ScriptFile>", True)
             Shell("System/FileArchiver_Proto System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         ElseIf a = "mob_proto" Then 'Descomipla mob_proto
-            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + Chr(13) + Chr(10) + vbTab + "<mob_proto_extract path='" + a + "'" + " output='" + a.replace("mob_proto", "mob_proto.xml") + "' />" + NewLine + "</ScriptFile>", True)
+            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + NewLine + vbTab + "<mob_proto_extract path='" + a + "'" + " output='" + a.replace("mob_proto", "mob_proto.xml") + "' />" + NewLine + "</ScriptFile>", True)
             Shell("System/FileArchiver_Proto System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         Else
@@ -125,7 +125,7 @@ Public Class Form1
             Shell("System/FileArchiver_Proto System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         ElseIf a = "mob_proto.xml" Then 'recompila mob_proto
-            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + Chr(13) + Chr(10) + vbTab + "<mob_proto_create path='" + a + "'" + " output='" + a.replace("mob_proto.xml", "mob_proto") + "' />" + NewLine + "</ScriptFile>", True)
+            My.Computer.FileSystem.WriteAllText("System/temp.xml", "<ScriptFile>" + NewLine + vbTab + "<mob_proto_create path='" + a + "'" + " output='" + a.replace("mob_proto.xml", "mob_proto") + "' />" + NewLine + "</ScriptFile>", True)
             Shell("System/FileArchiver_Proto System/temp.xml", vbMinimizedFocus)
             Timer1.Enabled = True
         Else
