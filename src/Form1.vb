@@ -46,7 +46,7 @@ Public Class Form1
                 archivo2X = archivo.Substring(archivo.LastIndexOf(a))
                 archivo2N = archivo2X.Replace(a + Path.DirectorySeparatorChar, "")
                 archivo2N = archivo2N.Replace("\", "/")
-                My.Computer.FileSystem.WriteAllText(a + ".xml", "" & (NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2N.Replace("d_/", "d:/") + "' Type='" + TipoArchivo + "'>" + "<![CDATA[" + a + "//" + archivo2N + "]]>" + "</File>"), True)
+                My.Computer.FileSystem.WriteAllText(a + ".xml", NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2N.Replace("d_/", "d:/") + "' Type='" + TipoArchivo + "'>" + "<![CDATA[" + a + "//" + archivo2N + "]]>" + "</File>", True)
 
             Next
             My.Computer.FileSystem.WriteAllText(a + ".xml", NewLine + vbTab + "</CreateEterPack>" + NewLine + "</ScriptFile>", True)
@@ -61,7 +61,7 @@ Public Class Form1
                 archivo2bX = archivo2.Substring(archivo2.LastIndexOf(a))
                 archivo2bN = archivo2bX.Replace(a + Path.DirectorySeparatorChar, "")
                 archivo2bN = archivo2bN.Replace("\", "/")
-                My.Computer.FileSystem.WriteAllText(a + ".xml", "" & (NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2bN.Replace("d_/", "d:/") + "' Type='" + TipoArchivo + "'>" + "<![CDATA[" + a + "//" + archivo2bN + "]]>" + "</File>"), True)
+                My.Computer.FileSystem.WriteAllText(a + ".xml", NewLine + vbTab + vbTab + "<File ArchivedPath='" + archivo2bN.Replace("d_/", "d:/") + "' Type='" + TipoArchivo + "'>" + "<![CDATA[" + a + "//" + archivo2bN + "]]>" + "</File>", True)
 
             Next
             My.Computer.FileSystem.WriteAllText(a + ".xml", NewLine + vbTab + "</CreateEterPack>" + NewLine + "</ScriptFile>", True)
