@@ -13,7 +13,6 @@ Public Class Form1
             My.Computer.FileSystem.DeleteFile("New_Version.rar")
         End If
         'Comprobando IvFile
-        Dim Extras As Boolean = IO.File.Exists("System/config.txt")
         Dim LineasArchivo() As String = System.IO.File.ReadAllLines(App_Path() & "System/config.txt")
         If LineasArchivo(0) = "IvFile=Si" Then
             TipoArchivo = "3"
@@ -37,7 +36,6 @@ Public Class Form1
     Sub CrearXml(a As Object)
         'CrearXML
         If TipoArchivo = "XTEA | LZO" Then
-            Dim archivos = My.Computer.FileSystem.FindInFiles(App_Path() + a, "", True, FileIO.SearchOption.SearchAllSubDirectories)
 
 
             My.Computer.FileSystem.WriteAllText(a + ".xml", "<ScriptFile Version='3'>" + ControlChars.NewLine + vbTab + "<CreateEterPack ArchivePath='" + a.replace("_descompilado", "") + "'>", False)
@@ -53,7 +51,6 @@ Public Class Form1
 
         ElseIf TipoArchivo = "3" Then
             System.IO.Directory.CreateDirectory(App_Path() + "iv")
-            Dim archivos2 = My.Computer.FileSystem.FindInFiles(App_Path() + a, "", True, FileIO.SearchOption.SearchAllSubDirectories)
             My.Computer.FileSystem.WriteAllText(a + ".xml", "<ScriptFile Version='3'>" + NewLine + vbTab + "<CreateEterPack ArchivePath='" + a.replace("_descompilado", "") + "' IvPath='iv/" + a.replace("_descompilado", "") + "'>", False)
 
             For Each archivo2 As String In My.Computer.FileSystem.GetFiles(App_Path() + a, FileIO.SearchOption.SearchAllSubDirectories)
@@ -71,7 +68,6 @@ Public Class Form1
     End Sub
     Sub Compilar(a As Object)
         'Compilando
-        Dim Extras As Boolean = IO.File.Exists("System/config.txt")
         Dim LineasArchivo() As String = System.IO.File.ReadAllLines(App_Path() & "System/config.txt")
         If LineasArchivo(0) = "IvFile=Si" Then
             TipoArchivo = "3"
