@@ -95,8 +95,7 @@ Public Class Form1
         Timer1.Enabled = True
     End Sub
     Sub Descompilar_Proto(a As Object)
-        Dim Existe_Temp1 As Boolean = IO.File.Exists(App_Path() & "System/temp.xml")
-        If Existe_Temp1 Then
+        If IO.File.Exists(App_Path() & "System/temp.xml") Then
             My.Computer.FileSystem.DeleteFile(App_Path() & "System/temp.xml")
         End If
         If a = "item_proto" Then 'Decompila item_proto
@@ -112,8 +111,7 @@ Public Class Form1
         End If
     End Sub
     Sub Compilar_Proto(a As Object)
-        Dim Existe_Temp1 As Boolean = IO.File.Exists(App_Path() & "System/temp.xml")
-        If Existe_Temp1 Then
+        If IO.File.Exists(App_Path() & "System/temp.xml") Then
             My.Computer.FileSystem.DeleteFile(App_Path() & "System/temp.xml")
         End If
         If a = "item_proto.xml" Then 'Recompila item_proto
@@ -129,8 +127,7 @@ Public Class Form1
         End If
     End Sub
     Sub Descompilar_Proto_Old(a As Object)
-        Dim Existe_Temp1 As Boolean = IO.File.Exists(App_Path() & "System/temp.xml")
-        If Existe_Temp1 Then
+        If IO.File.Exists(App_Path() & "System/temp.xml") Then
             My.Computer.FileSystem.DeleteFile(App_Path() & "System/temp.xml")
         End If
         If a = "item_proto" Then 'Decompila item_proto
@@ -146,8 +143,7 @@ Public Class Form1
         End If
     End Sub
     Sub Compilar_Proto_Old(a As Object)
-        Dim Existe_Temp1 As Boolean = IO.File.Exists(App_Path() & "System/temp.xml")
-        If Existe_Temp1 Then
+        If IO.File.Exists(App_Path() & "System/temp.xml") Then
             My.Computer.FileSystem.DeleteFile(App_Path() & "System/temp.xml")
         End If
         If a = "item_proto.xml" Then 'Recompila item_proto
@@ -308,8 +304,7 @@ Public Class Form1
                 MsgBox("No hay Actualizaciones")
             Else
 
-                Dim Existe_Temp1 As Boolean = IO.File.Exists(App_Path() & "System/install.bat")
-                If Existe_Temp1 Then
+                If IO.File.Exists(App_Path() & "System/install.bat") Then
                     My.Computer.FileSystem.DeleteFile(App_Path() & "System/install.bat")
                 End If
                 My.Computer.FileSystem.WriteAllText("System/install.bat", "@echo off" & Constants.vbNewLine & "System\unrar.exe x -y New_Version.rar" & Constants.vbNewLine & "del New_Version.rar" & Constants.vbNewLine & "start ZoneArchiver.exe", True)
