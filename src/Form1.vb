@@ -326,11 +326,11 @@ Public Class Form1
         End If
     End Sub
 
-    Function DownloadFile(ByRef URL As String, ByRef DestinationPath As String)
+    Sub DownloadFile(URL As String, DestinationPath As String)
 
         My.Computer.Network.DownloadFile(URL, DestinationPath, Nothing, Nothing, True, 8000, True)
 
-    End Function
+    End Sub
 
     Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         porciento = 0
